@@ -221,7 +221,7 @@ Public Class eTunes
             Dim itemy As New ListViewItem
             ' Removes the folder path and any backslashes to get the bare file name. For example,
             ' folder "C:\Music" and file "C:\Music\a.mp3" give "a.mp3".
-            Dim x3 As String = x2.Replace(path, "").Replace("\", "")
+            Dim x3 As String = x2.Replace(path, "").Replace("\", "").Replace("/", "")
             itemy.Text = Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Artist))
             itemy.SubItems.Add(TrimComplete(Tag(MP3ID3v1.FrameTypes.Title)))
             itemy.SubItems.Add(x3)
@@ -485,6 +485,28 @@ Public Class eTunes
     End Sub
     Private Sub songlist_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles songlist.SelectedIndexChanged
         filledit()
+    End Sub
+    Private Sub b3_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        If editid3.Visible = False Then
+            editid3.Visible = True
+            b3.BackgroundImage = New Bitmap(Me.GetType(), "id3c.png")
+            filledit()
+        Else
+            ' The second click saves the fields into the first selected song's tag. The rows
+            ' follow through songw_Changed.
+            If songlist.SelectedItems.Count > 0 AndAlso IO.File.Exists(songlist.SelectedItems(0).SubItems(3).Text) Then
+                Dim Tag As New MP3ID3v1(songlist.SelectedItems(0).SubItems(3).Text)
+                Tag(MP3ID3v1.FrameTypes.Artist) = cartist.Text
+                Tag(MP3ID3v1.FrameTypes.Title) = ctitle.Text
+                Tag(MP3ID3v1.FrameTypes.Album) = calbum.Text
+                Tag(MP3ID3v1.FrameTypes.Year) = cyear.Text
+                Tag(MP3ID3v1.FrameTypes.Comment) = ccomment.Text
+                Tag(MP3ID3v1.FrameTypes.Track) = ctrack.Text
+                Tag.Update()
+            End If
+            editid3.Visible = False
+            b3.BackgroundImage = New Bitmap(Me.GetType(), "id3a.png")
+        End If
     End Sub
     Private Sub b4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles b4.Click
         If random.Visible = False Then
