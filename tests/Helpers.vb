@@ -45,10 +45,26 @@ Module Helpers
     ''' </summary>
     Public Function Open() As eTunes.eTunes
         NewLibrary()
-        Dim f As New eTunes.eTunes
+        Dim f As eTunes.eTunes = Fresh()
         f.Show()
         Watcher(f).EnableRaisingEvents = False
         Return f
+    End Function
+
+    Private Last As eTunes.eTunes
+
+    ''' <summary>
+    ''' A new main window. The previous test's window is closed first, so that a message box,
+    ''' which repaints every open window, finds none in the state that test left.
+    ''' </summary>
+    Public Function Fresh() As eTunes.eTunes
+        If Last IsNot Nothing Then
+            Dim tray As NotifyIcon = CType(Field(Last, "TrayIcon"), NotifyIcon)
+            If tray IsNot Nothing Then tray.Visible = False
+            Last.Dispose()
+        End If
+        Last = New eTunes.eTunes
+        Return Last
     End Function
 
     Public Function Watcher(ByVal f As eTunes.eTunes) As FileSystemWatcher

@@ -6,7 +6,7 @@ Public Class LibraryTests
         eTunes.eTunes.settings.Write("Main", "1", False)
         eTunes.eTunes.settings.Write("Main", "2", False)
         eTunes.eTunes.listx.Write("Mix", "NewPlayList", "")
-        Dim f As New eTunes.eTunes
+        Dim f As eTunes.eTunes = Fresh()
         f.Show()
         Watcher(f).EnableRaisingEvents = False
         Assert.Equal(FormBorderStyle.None, f.FormBorderStyle)
@@ -22,7 +22,7 @@ Public Class LibraryTests
     Public Sub FirstRunShowsOptionsAndWelcomeAndLeavesList()
         NewLibrary()
         eTunes.eTunes.settings.DeleteKey("Main", "Folder")
-        Dim f As New eTunes.eTunes
+        Dim f As eTunes.eTunes = Fresh()
         Dim message As String = Answer(DialogResult.OK, Sub() f.Show())
         Assert.Contains("select the folder", message)
         Dim ops As Form = CType(Field(f, "ops"), Form)

@@ -57,7 +57,7 @@ Public Class RuleTests
     Public Sub IniEncodedKeysComeBackUnchanged()
         Dim file As String = Scratch("keys.ini")
         Dim ini As New IniReader(file)
-        Dim key As String = New eTunes.eTunes().SimpleCrypt("/music/a b.mp3|a b.mp3") & ChrW(&H20AC)
+        Dim key As String = Fresh().SimpleCrypt("/music/a b.mp3|a b.mp3") & ChrW(&H20AC)
         ini.Write("Mix", key, "")
         ini.Write("Mix", "second", "")
         Assert.Equal(key & vbNullChar & "second", INIAccess.INIRead(file, "Mix", Nothing, ""))
