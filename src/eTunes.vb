@@ -54,6 +54,8 @@ Public Class eTunes
     Public Sub New()
         MyBase.New()
         InitializeComponent()
+        ' The watcher's events are raised on this form's thread, where the lists live.
+        songw.SynchronizingObject = Me
         lvwColumnSorter = New ListViewColumnSorter
         songlist.ListViewItemSorter = lvwColumnSorter
         AddHandler b3.Click, AddressOf b3_Click
@@ -100,10 +102,10 @@ Public Class eTunes
         songlist.Items.Clear()
             For Each ItemX As ListViewItem In buffer.Items
                 ' The search text is artist, title, file name and album, without the path,
-                ' lowercased on both sides. Because Like is used, "?", "#" and "[...]" in the
-                ' query act as pattern characters. For example, "beat" matches an artist of "The
-                ' Beatles".
-                If LCase(ItemX.Text & " " & ItemX.SubItems(1).Text & " " & ItemX.SubItems(2).Text & " " & ItemX.SubItems(4).Text) Like "*" & LCase(query.Text) & "*" Then
+                ' lowercased on both sides. Because Like is used, "?" and "#" in the query act as
+                ' pattern characters, while "[" is matched as itself. For example, "beat" matches
+                ' an artist of "The Beatles".
+                If LCase(ItemX.Text & " " & ItemX.SubItems(1).Text & " " & ItemX.SubItems(2).Text & " " & ItemX.SubItems(4).Text) Like "*" & LCase(query.Text).Replace("[", "[[]") & "*" Then
                     Dim ItemxX As New ListViewItem
                     ItemxX.Text = ItemX.Text
                     ItemxX.SubItems.Add(ItemX.SubItems(1).Text)
@@ -567,7 +569,14 @@ Public Class eTunes
     Private Sub songw_Changed(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles songw.Changed
         Dim itemy As New ListViewItem
         Dim itemyx As New ListViewItem
-        Dim Tag As New MP3ID3v1(e.FullPath)
+        Dim Tag As MP3ID3v1
+        ' A file that is still being written cannot be read yet; its later Changed event updates
+        ' the rows.
+        Try
+            Tag = New MP3ID3v1(e.FullPath)
+        Catch ex As Exception
+            Exit Sub
+        End Try
         For Each itemy In buffer.Items
             ' Paths are compared without regard to case, as Windows paths are.
             If LCase(itemy.SubItems(3).Text) = LCase(e.FullPath) Then
@@ -867,10 +876,10 @@ Public Class eTunes
         newname.Text = newname.Text.Replace("<", vbNullString)
         newname.Text = newname.Text.Replace(">", vbNullString)
         If Me.songlist.SelectedItems.Count > 0 Then
-            ' The new path is made by replacing the old file name text within the full path. For
-            ' example, "C:\Music\a.mp3" renamed to "b.mp3" gives "C:\Music\b.mp3". The list rows
-            ' are updated later by songw_Renamed when the watcher reports the rename.
-            IO.File.Move(Me.songlist.SelectedItems(0).SubItems(3).Text, Me.songlist.SelectedItems(0).SubItems(3).Text.Replace(Me.songlist.SelectedItems(0).SubItems(2).Text, newname.Text))
+            ' The new path is the new name in the old file's folder. For example, "C:\Music\a.mp3"
+            ' renamed to "b.mp3" gives "C:\Music\b.mp3". The list rows are updated later by
+            ' songw_Renamed when the watcher reports the rename.
+            IO.File.Move(Me.songlist.SelectedItems(0).SubItems(3).Text, IO.Path.Combine(IO.Path.GetDirectoryName(Me.songlist.SelectedItems(0).SubItems(3).Text), newname.Text))
         End If
         newnamepanel.Hide()
     End Sub

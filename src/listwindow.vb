@@ -68,7 +68,7 @@ Public Class listwindow
     Private Sub Label4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label4.Click
         If playbox.SelectedItems.Count > 0 Then
             playbox.Enabled = False
-            If MsgBox("Are you sure you want to delete the playlist " & playbox.SelectedItem & "?", 32 & 4) = MsgBoxResult.Yes Then
+            If MsgBox("Are you sure you want to delete the playlist " & playbox.SelectedItem & "?", 32 Or 4) = MsgBoxResult.Yes Then
                 listx.DeleteSection(playbox.SelectedItem)
             End If
             playbox.Enabled = True
@@ -121,8 +121,9 @@ Public Class listwindow
                 MyIni.Write(nameboxtext.Text, item1, " ")
             Next
             ' The keys are copied to the new name first. The old section is deleted only after
-            ' that, while the selected item still holds the old name.
-            listx.DeleteSection(playbox.SelectedItem)
+            ' that, while the selected item still holds the old name, and not when the new name
+            ' is the same section.
+            If LCase(nameboxtext.Text) <> LCase(playbox.SelectedItem) Then listx.DeleteSection(playbox.SelectedItem)
             playbox.Items.Clear()
             For Each item In listx.GetSectionNames()
                 playbox.Items.Add(item)

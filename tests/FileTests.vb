@@ -63,6 +63,23 @@ Public Class FileTests
         Run(f, "songw_Changed", Watcher(f), New FileSystemEventArgs(WatcherChangeTypes.Changed, Music, "help.mp3"))
         Assert.Contains("The Beatles|Help Me|help.mp3", Rows(f.songlist))
         Assert.Contains("The Beatles|Help Me|help.mp3", Rows(f.buffer))
+        Using held As New FileStream(Path.Combine(Music, "help.mp3"), FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+            Run(f, "songw_Changed", Watcher(f), New FileSystemEventArgs(WatcherChangeTypes.Changed, Music, "help.mp3"))
+        End Using
+        Assert.Contains("The Beatles|Help Me|help.mp3", Rows(f.songlist))
+        ' The running watcher hands its events to the window's thread.
+        Dim onWindowThread As Boolean? = Nothing
+        AddHandler Watcher(f).Created, Sub() onWindowThread = Not f.InvokeRequired
+        Watcher(f).EnableRaisingEvents = True
+        WriteSong("let.mp3", "Let It Be", "The Beatles", "Let It Be")
+        For i As Integer = 1 To 100
+            If onWindowThread.HasValue Then Exit For
+            Application.DoEvents()
+            Threading.Thread.Sleep(100)
+        Next
+        Watcher(f).EnableRaisingEvents = False
+        Assert.True(onWindowThread)
+        Assert.Contains("The Beatles|Let It Be|let.mp3", Rows(f.songlist))
     End Sub
 
     ''' <summary>The shell32 stand-in reports on standard output, which is caught in a file here.</summary>

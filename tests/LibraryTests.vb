@@ -79,6 +79,11 @@ Public Class LibraryTests
         f.query.Text = "nothing like it"
         Run(f, "sbutton_Click")
         Assert.Equal("No Search Results", f.songlist.Items(0).SubItems(1).Text)
+        For Each bracketed As String In {"[e]", "[e"}
+            f.query.Text = bracketed
+            Run(f, "sbutton_Click")
+            Assert.Equal("No Search Results", f.songlist.Items(0).SubItems(1).Text)
+        Next
         Assert.Equal(3, f.buffer.Items.Count)
     End Sub
 

@@ -30,6 +30,11 @@ Public Class PlaylistTests
         Assert.Equal({"song"}, Keys("Jazz"))
         Assert.Equal({"Jazz"}, SubmenuNames(f))
         manager.playbox.SelectedItem = "Jazz"
+        Run(manager, "Label6_Click")
+        Run(manager, "Ok_Click_1")
+        Assert.Equal({"Jazz"}, Sections())
+        Assert.Equal({"song"}, Keys("Jazz"))
+        manager.playbox.SelectedItem = "Jazz"
         Assert.Contains("Jazz", Answer(DialogResult.Yes, Sub() Run(manager, "Label4_Click")))
         Assert.Empty(Sections())
         Assert.Empty(SubmenuNames(f))
