@@ -1,11 +1,11 @@
 ''' <summary>
-''' The about window, toggled by the main window's b5 button. Register raises bn, and the main
-''' window then opens the registration form.
+''' The about window, toggled by the main window's b5 button. Register raises RegisterClick, and
+''' the main window then opens the registration form.
 ''' </summary>
 Public Class about
     Inherits System.Windows.Forms.Form
 
-    Public Event bn()
+    Public Event RegisterClick()
 
     Public Sub New()
         MyBase.New()
@@ -37,7 +37,7 @@ Public Class about
     End Sub
 
     Private Sub register_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles register.Click
-        RaiseEvent bn()
+        RaiseEvent RegisterClick()
     End Sub
 
     Private Sub closeabout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles closeabout.Click

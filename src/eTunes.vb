@@ -7,9 +7,9 @@ Public Class eTunes
 
     Protected WithEvents songw As New System.IO.FileSystemWatcher
     Private WithEvents ops As New options
-    Private WithEvents tttw As New about
+    Private WithEvents aboutForm As New about
     Private mouse_offset As Point
-    Private erica As Integer
+    Private randomSongs As Integer
     ''' <summary>
     ''' Ticks mod Integer.MaxValue always fits in the Integer seed.
     ''' </summary>
@@ -216,18 +216,18 @@ Public Class eTunes
         songw.Path = path
         songw.EnableRaisingEvents = True
         songlist.ContextMenu = songmain
-        Dim x2 As String
+        Dim filePath As String
         ' Only the top folder is read, not subfolders, and every file in it is passed to MP3ID3v1.
-        For Each x2 In Directory.GetFiles(path)
-            Dim Tag As New MP3ID3v1(x2)
+        For Each filePath In Directory.GetFiles(path)
+            Dim Tag As New MP3ID3v1(filePath)
             Dim itemy As New ListViewItem
             ' Removes the folder path and any backslashes to get the bare file name. For example,
             ' folder "C:\Music" and file "C:\Music\a.mp3" give "a.mp3".
-            Dim x3 As String = x2.Replace(path, "").Replace("\", "").Replace("/", "")
+            Dim bareName As String = filePath.Replace(path, "").Replace("\", "").Replace("/", "")
             itemy.Text = Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Artist))
             itemy.SubItems.Add(TrimComplete(Tag(MP3ID3v1.FrameTypes.Title)))
-            itemy.SubItems.Add(x3)
-            itemy.SubItems.Add(x2)
+            itemy.SubItems.Add(bareName)
+            itemy.SubItems.Add(filePath)
             itemy.SubItems.Add(Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Album)))
             buffer.Items.Add(itemy)
         Next
@@ -335,8 +335,8 @@ Public Class eTunes
         songlist.GridLines = settings.ReadBoolean("Main", "1", True)
         songlist.MultiSelect = settings.ReadBoolean("Main", "2", True)
         fillsongmain()
-        ' erica is the number of random songs, with 5 used when none is stored.
-        erica = settings.ReadInteger("Main", "RandomSongs", "5")
+        ' The number of random songs is 5 when none is stored.
+        randomSongs = settings.ReadInteger("Main", "RandomSongs", "5")
         donate()
     End Sub
     Private Sub titlebar_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles titlebar.MouseEnter
@@ -381,18 +381,18 @@ Public Class eTunes
         Call refx()
     End Sub
     Private Sub songw_Created(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles songw.Created
-        Dim me12 As Boolean = True
+        Dim retry As Boolean = True
         ' A newly created file may still be being written. The loop retries the tag read once a
         ' second until it succeeds or the file disappears, and DoEvents keeps the window
         ' responding while it waits.
-        Do While me12 And IO.File.Exists(e.FullPath)
-            me12 = False
+        Do While retry And IO.File.Exists(e.FullPath)
+            retry = False
             Application.DoEvents()
             System.Threading.Thread.Sleep(1000)
             Try
-                Dim x02 As New MP3ID3v1(e.FullPath)
+                Dim probe As New MP3ID3v1(e.FullPath)
             Catch ex As Exception
-                me12 = True
+                retry = True
                 Exit Try
             Finally
 
@@ -516,23 +516,23 @@ Public Class eTunes
             b4.BackgroundImage = New Bitmap(Me.GetType(), "randc.png")
             ' The trackbar only accepts 1 to 25, so a stored value outside that range is not
             ' applied to it.
-            If erica > 0 And erica < 26 Then rands.Value = erica
-            ransongs.Text = erica
+            If randomSongs > 0 And randomSongs < 26 Then rands.Value = randomSongs
+            ransongs.Text = randomSongs
         Else
             If IsNumeric(ransongs.Text) = False Then
                 MsgBox("Number of random songs must be a number", 48)
                 Exit Sub
             End If
-            erica = CInt(ransongs.Text)
+            randomSongs = CInt(ransongs.Text)
             ' The count is capped at the library size, but each pick is independent, so the same
             ' song can appear more than once. An empty library or a count of zero or less adds
             ' nothing.
-            If erica > buffer.Items.Count Then erica = buffer.Items.Count
-            settings.Write("Main", "RandomSongs", erica)
+            If randomSongs > buffer.Items.Count Then randomSongs = buffer.Items.Count
+            settings.Write("Main", "RandomSongs", randomSongs)
             songlist.BeginUpdate()
             buffer.BeginUpdate()
             songlist.Items.Clear()
-            For i As Integer = 1 To erica
+            For i As Integer = 1 To randomSongs
                 Dim tmp As New ListViewItem
                 Dim a As Integer = GetRandomNumber(0, buffer.Items.Count - 1)
                 tmp.Text = buffer.Items(a).Text
@@ -554,7 +554,7 @@ Public Class eTunes
     End Sub
     Private Sub rands_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rands.ValueChanged
         ransongs.Text = rands.Value
-        erica = rands.Value
+        randomSongs = rands.Value
     End Sub
     Private Sub cancelran_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cancelran.Click
         random.Visible = False
@@ -822,10 +822,10 @@ Public Class eTunes
             ops.Show()
         End If
     End Sub
-    Private Sub ops_data(ByVal Q As Boolean, ByVal W As Boolean, ByVal E As Boolean, ByVal R As Boolean) Handles ops.data
-        songlist.GridLines = Q
-        songlist.MultiSelect = W
-        If E = True Then
+    Private Sub ops_data(ByVal gridLines As Boolean, ByVal multiSelect As Boolean, ByVal imeOn As Boolean, ByVal refreshAtStart As Boolean) Handles ops.data
+        songlist.GridLines = gridLines
+        songlist.MultiSelect = multiSelect
+        If imeOn = True Then
             buffer.ImeMode = Windows.Forms.ImeMode.On
             songlist.ImeMode = Windows.Forms.ImeMode.On
         Else
@@ -836,10 +836,10 @@ Public Class eTunes
         refx()
     End Sub
     Private Sub b5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles b5.Click
-        If tttw.Visible = False Then
-            tttw.Show()
+        If aboutForm.Visible = False Then
+            aboutForm.Show()
         Else
-            tttw.Hide()
+            aboutForm.Hide()
         End If
     End Sub
     Private Sub xx_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles xx.Click
@@ -906,7 +906,7 @@ Public Class eTunes
             End If
         Next
     End Sub
-    Private Sub tttw_bn() Handles tttw.bn
+    Private Sub aboutForm_RegisterClick() Handles aboutForm.RegisterClick
         xj.Show()
     End Sub
 #End Region

@@ -6,7 +6,7 @@
 Public Class options
     Inherits System.Windows.Forms.Form
 
-    Public Event data(ByVal Q As Boolean, ByVal W As Boolean, ByVal E As Boolean, ByVal R As Boolean)
+    Public Event data(ByVal gridLines As Boolean, ByVal multiSelect As Boolean, ByVal imeOn As Boolean, ByVal refreshAtStart As Boolean)
 
     Public Sub New()
         MyBase.New()

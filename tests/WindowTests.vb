@@ -19,7 +19,7 @@ Public Class WindowTests
     Public Sub AboutOpensRegistrationWhichStoresWhatDonateChecksAndClears()
         Dim f As eTunes.eTunes = Open()
         Run(f, "b5_Click")
-        Dim about As Form = CType(Field(f, "tttw"), Form)
+        Dim about As Form = CType(Field(f, "aboutForm"), Form)
         Assert.True(about.Visible)
         Assert.Contains("eTunes 2.8", CType(Field(about, "Label1"), Label).Text)
         Run(about, "register_Click")
