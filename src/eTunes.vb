@@ -71,12 +71,12 @@ Public Class eTunes
          System.Windows.Forms.Menu).MenuItems, System.Windows.Forms.Menu.MenuItemCollection).Clear()
         Dim Sectionname As String
         For Each Sectionname In Inix.GetSectionNames
-            Dim MenuItem6 As New MenuItem(Sectionname, New System.EventHandler(AddressOf MenuItem6_Click))
+            Dim playlistItem As New MenuItem(Sectionname, New System.EventHandler(AddressOf MenuItem6_Click))
             DirectCast(DirectCast(songmain.MenuItems(6), System.Windows.Forms.Menu).MenuItems, _
-              System.Windows.Forms.Menu.MenuItemCollection).Add(MenuItem6)
+              System.Windows.Forms.Menu.MenuItemCollection).Add(playlistItem)
         Next
     End Function
-    Private Sub inisorter(ByVal i As Integer)
+    Private Sub sortby(ByVal i As Integer)
 
         ' Clicking a new column sorts it ascending, and clicking the same column again reverses
         ' the direction.
@@ -548,7 +548,7 @@ Public Class eTunes
             b4.BackgroundImage = New Bitmap(Me.GetType(), "randa.png")
         End If
     End Sub
-    Private Sub TextBox1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ransongs.TextChanged
+    Private Sub ransongs_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ransongs.TextChanged
     End Sub
     Private Sub Label3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label3.Click
     End Sub
@@ -639,7 +639,7 @@ Public Class eTunes
             Application.Exit()
         End If
     End Sub
-    Private Sub MenuItem1_Mousedown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
+    Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
         ' The count is checked first, because an empty library has no valid index.
         If buffer.Items.Count > 0 Then System.Diagnostics.Process.Start(buffer.Items(GetRandomNumber(0, buffer.Items.Count - 1)).SubItems(3).Text)
     End Sub
@@ -651,12 +651,12 @@ Public Class eTunes
         Me.WindowState = FormWindowState.Normal
     End Sub
     Private Sub songlist_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles songlist.ColumnClick
-        Call inisorter(e.Column)
+        Call sortby(e.Column)
     End Sub
-    Private Sub playl_click() Handles playl.songmainfill
+    Private Sub playl_songmainfill() Handles playl.songmainfill
         fillsongmain()
     End Sub
-    Private Sub playl_click(ByVal dataString As String) Handles playl.GetData
+    Private Sub playl_GetData(ByVal dataString As String) Handles playl.GetData
         ' The open playlist's section name is kept here, because MenuItem28_Click needs it to
         ' delete keys from the right section.
         query.Tag = dataString
@@ -715,13 +715,13 @@ Public Class eTunes
         playsong()
     End Sub
     Private Sub MenuItem15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem15.Click
-        inisorter(0)
+        sortby(0)
     End Sub
     Private Sub MenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem16.Click
-        inisorter(1)
+        sortby(1)
     End Sub
     Private Sub MenuItem17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem17.Click
-        inisorter(2)
+        sortby(2)
     End Sub
     Private Sub MenuItem18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem18.Click
         Call copy()
@@ -751,13 +751,13 @@ Public Class eTunes
 
     End Sub
     Private Sub MenuItem23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem23.Click
-        inisorter(0)
+        sortby(0)
     End Sub
     Private Sub MenuItem24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem24.Click
-        inisorter(1)
+        sortby(1)
     End Sub
     Private Sub MenuItem25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem25.Click
-        inisorter(2)
+        sortby(2)
     End Sub
     Private Sub MenuItem26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem26.Click
         Call copy()

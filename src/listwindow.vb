@@ -10,14 +10,14 @@ Public Class listwindow
     End Sub
     '===============================BORDERLESS METHOD=====================================
     Dim mouse_offset As Point
-    Private Sub mybase_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles Panel1.MouseDown
+    Private Sub Panel1_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles Panel1.MouseDown
         ' Store the click point negated so the move handler can add it to the screen position and
         ' keep the grabbed spot under the cursor. Panel1 sits at the form's origin, so panel
         ' coordinates equal form coordinates. Example: a click at (10, 5) with the cursor at
         ' screen (300, 200) puts the form at (290, 195).
         mouse_offset = New Point(-e.X, -e.Y)
     End Sub
-    Private Sub mybase_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles Panel1.MouseMove
+    Private Sub Panel1_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles Panel1.MouseMove
         If e.Button = MouseButtons.Left Then
             Dim mousepos As Point = sender.findform.MousePosition
             mousepos.Offset(mouse_offset.X, mouse_offset.Y)
