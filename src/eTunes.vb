@@ -106,26 +106,26 @@ Public Class eTunes
                 ' pattern characters, while "[" is matched as itself. For example, "beat" matches
                 ' an artist of "The Beatles".
                 If LCase(ItemX.Text & " " & ItemX.SubItems(1).Text & " " & ItemX.SubItems(2).Text & " " & ItemX.SubItems(4).Text) Like "*" & LCase(query.Text).Replace("[", "[[]") & "*" Then
-                    Dim ItemxX As New ListViewItem
-                    ItemxX.Text = ItemX.Text
-                    ItemxX.SubItems.Add(ItemX.SubItems(1).Text)
-                    ItemxX.SubItems.Add(ItemX.SubItems(2).Text)
-                    ItemxX.SubItems.Add(ItemX.SubItems(3).Text)
-                    ItemxX.SubItems.Add(ItemX.SubItems(4).Text)
-                    songlist.Items.Add(ItemxX)
+                    Dim songItem As New ListViewItem
+                    songItem.Text = ItemX.Text
+                    songItem.SubItems.Add(ItemX.SubItems(1).Text)
+                    songItem.SubItems.Add(ItemX.SubItems(2).Text)
+                    songItem.SubItems.Add(ItemX.SubItems(3).Text)
+                    songItem.SubItems.Add(ItemX.SubItems(4).Text)
+                    songlist.Items.Add(songItem)
                 End If
             Next
 
         ' This placeholder row has no path in column 3, so playsong's File.Exists check skips it.
         If songlist.Items.Count = 0 Then
-            Dim Itemxyx As New ListViewItem
+            Dim noResults As New ListViewItem
         
-                Itemxyx.SubItems.Add("No Search Results")
-                Itemxyx.SubItems.Add("")
-                Itemxyx.SubItems.Add("")
-                Itemxyx.SubItems.Add("")
-                Itemxyx.SubItems.Add("")
-            songlist.Items.Add(Itemxyx)
+                noResults.SubItems.Add("No Search Results")
+                noResults.SubItems.Add("")
+                noResults.SubItems.Add("")
+                noResults.SubItems.Add("")
+                noResults.SubItems.Add("")
+            songlist.Items.Add(noResults)
          
         End If
         songlist.EndUpdate()
@@ -190,13 +190,13 @@ Public Class eTunes
         songlist.BeginUpdate()
         songlist.Items.Clear()
             For Each ItemX As ListViewItem In buffer.Items
-                Dim ItemxX As New ListViewItem
-                ItemxX.Text = ItemX.Text
-                ItemxX.SubItems.Add(ItemX.SubItems(1).Text)
-                ItemxX.SubItems.Add(ItemX.SubItems(2).Text)
-                ItemxX.SubItems.Add(ItemX.SubItems(3).Text)
-                ItemxX.SubItems.Add(ItemX.SubItems(4).Text)
-                songlist.Items.Add(ItemxX)
+                Dim songItem As New ListViewItem
+                songItem.Text = ItemX.Text
+                songItem.SubItems.Add(ItemX.SubItems(1).Text)
+                songItem.SubItems.Add(ItemX.SubItems(2).Text)
+                songItem.SubItems.Add(ItemX.SubItems(3).Text)
+                songItem.SubItems.Add(ItemX.SubItems(4).Text)
+                songlist.Items.Add(songItem)
             Next
         songlist.EndUpdate()
     End Sub
@@ -402,25 +402,25 @@ Public Class eTunes
 
 
             Dim Tag As New MP3ID3v1(e.FullPath)
-            Dim itemy As New ListViewItem
+            Dim songItem As New ListViewItem
             ' Two separate items are built because a ListViewItem can belong to only one ListView
             ' at a time.
-            Dim itemyx As New ListViewItem
+            Dim bufferItem As New ListViewItem
 
-            itemy.Text = Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Artist))
-            itemy.SubItems.Add(Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Title)))
-            itemy.SubItems.Add(e.Name)
-            itemy.SubItems.Add(e.FullPath)
-            itemy.SubItems.Add(Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Album)))
-            itemy.SubItems.Add(0)
-            itemyx.Text = Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Artist))
-            itemyx.SubItems.Add(Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Title)))
-            itemyx.SubItems.Add(e.Name)
-            itemyx.SubItems.Add(e.FullPath)
-            itemyx.SubItems.Add(Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Album)))
-            itemyx.SubItems.Add(0)
-            songlist.Items.AddRange(New System.Windows.Forms.ListViewItem() {itemy})
-            buffer.Items.AddRange(New System.Windows.Forms.ListViewItem() {itemyx})
+            songItem.Text = Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Artist))
+            songItem.SubItems.Add(Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Title)))
+            songItem.SubItems.Add(e.Name)
+            songItem.SubItems.Add(e.FullPath)
+            songItem.SubItems.Add(Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Album)))
+            songItem.SubItems.Add(0)
+            bufferItem.Text = Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Artist))
+            bufferItem.SubItems.Add(Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Title)))
+            bufferItem.SubItems.Add(e.Name)
+            bufferItem.SubItems.Add(e.FullPath)
+            bufferItem.SubItems.Add(Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Album)))
+            bufferItem.SubItems.Add(0)
+            songlist.Items.AddRange(New System.Windows.Forms.ListViewItem() {songItem})
+            buffer.Items.AddRange(New System.Windows.Forms.ListViewItem() {bufferItem})
             Label10.Text = "Managing " & buffer.Items.Count & " Songs. Ready."
         End If
 
@@ -567,8 +567,8 @@ Public Class eTunes
         b3.BackgroundImage = New Bitmap(Me.GetType(), "id3a.png")
     End Sub
     Private Sub songw_Changed(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles songw.Changed
-        Dim itemy As New ListViewItem
-        Dim itemyx As New ListViewItem
+        Dim bufferItem As New ListViewItem
+        Dim songItem As New ListViewItem
         Dim Tag As MP3ID3v1
         ' A file that is still being written cannot be read yet; its later Changed event updates
         ' the rows.
@@ -577,19 +577,19 @@ Public Class eTunes
         Catch ex As Exception
             Exit Sub
         End Try
-        For Each itemy In buffer.Items
+        For Each bufferItem In buffer.Items
             ' Paths are compared without regard to case, as Windows paths are.
-            If LCase(itemy.SubItems(3).Text) = LCase(e.FullPath) Then
-                buffer.Items(itemy.Index).Text = Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Artist))
-                buffer.Items(itemy.Index).SubItems(1).Text = Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Title))
-                buffer.Items(itemy.Index).SubItems(4).Text = Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Album))
+            If LCase(bufferItem.SubItems(3).Text) = LCase(e.FullPath) Then
+                buffer.Items(bufferItem.Index).Text = Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Artist))
+                buffer.Items(bufferItem.Index).SubItems(1).Text = Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Title))
+                buffer.Items(bufferItem.Index).SubItems(4).Text = Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Album))
             End If
         Next
-        For Each itemyx In songlist.Items
-            If LCase(itemyx.SubItems(3).Text) = LCase(e.FullPath) Then
-                songlist.Items(itemyx.Index).Text = Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Artist))
-                songlist.Items(itemyx.Index).SubItems(1).Text = Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Title))
-                songlist.Items(itemyx.Index).SubItems(4).Text = Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Album))
+        For Each songItem In songlist.Items
+            If LCase(songItem.SubItems(3).Text) = LCase(e.FullPath) Then
+                songlist.Items(songItem.Index).Text = Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Artist))
+                songlist.Items(songItem.Index).SubItems(1).Text = Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Title))
+                songlist.Items(songItem.Index).SubItems(4).Text = Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Album))
             End If
         Next
     End Sub
