@@ -62,20 +62,17 @@ Public Class eTunes
     End Sub
 
 #Region "Mine"
-    Public Function fillsongmain()
-        Dim Inix As New IniReader(Directory.GetCurrentDirectory + "\playlist.dll")
-        ' Item 6 of songmain is "Add to Playlist". Its submenu is rebuilt with one entry per
+    Public Sub fillsongmain()
+        ' MenuItem7 is songmain's "Add to Playlist". Its submenu is rebuilt with one entry per
         ' playlist section, and each entry's text is the section name that MenuItem6_Click writes
         ' to.
-        DirectCast(DirectCast(songmain.MenuItems(6), _
-         System.Windows.Forms.Menu).MenuItems, System.Windows.Forms.Menu.MenuItemCollection).Clear()
+        MenuItem7.MenuItems.Clear()
         Dim Sectionname As String
-        For Each Sectionname In Inix.GetSectionNames
+        For Each Sectionname In listx.GetSectionNames
             Dim playlistItem As New MenuItem(Sectionname, New System.EventHandler(AddressOf MenuItem6_Click))
-            DirectCast(DirectCast(songmain.MenuItems(6), System.Windows.Forms.Menu).MenuItems, _
-              System.Windows.Forms.Menu.MenuItemCollection).Add(playlistItem)
+            MenuItem7.MenuItems.Add(playlistItem)
         Next
-    End Function
+    End Sub
     Private Sub sortby(ByVal i As Integer)
 
         ' Clicking a new column sorts it ascending, and clicking the same column again reverses
@@ -171,13 +168,13 @@ Public Class eTunes
         ' This Function can encode / decode a String
 
         ' Encode/Decode each char with ASCII+128
-        Dim C As Integer, D As String
+        Dim C As Integer, D As Integer
         For C = 1 To Len(Text)
             ' Characters below 128 are shifted up by 128 and characters above 128 are shifted down
             ' by 128, so applying the function twice gives back the text it started with. For
             ' example, "A" (65) becomes Chr(193), and Chr(193) becomes "A" again.
             If Asc(Mid$(Text, C, 1)) < 128 Then D = Asc(Mid$(Text, C, 1)) + 128 Else If Asc(Mid$(Text, C, 1)) > 128 Then D = Asc(Mid$(Text, C, 1)) - 128
-            Mid(Text, C, 1) = Chr(CInt(D))
+            Mid(Text, C, 1) = Chr(D)
         Next C
         ' and the result is in the original String (Text)
         SimpleCrypt = Text
@@ -336,7 +333,7 @@ Public Class eTunes
         songlist.MultiSelect = settings.ReadBoolean("Main", "2", True)
         fillsongmain()
         ' The number of random songs is 5 when none is stored.
-        randomSongs = settings.ReadInteger("Main", "RandomSongs", "5")
+        randomSongs = settings.ReadInteger("Main", "RandomSongs", 5)
         donate()
     End Sub
     Private Sub titlebar_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles titlebar.MouseEnter
@@ -419,8 +416,8 @@ Public Class eTunes
             bufferItem.SubItems.Add(e.FullPath)
             bufferItem.SubItems.Add(Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Album)))
             bufferItem.SubItems.Add(0)
-            songlist.Items.AddRange(New System.Windows.Forms.ListViewItem() {songItem})
-            buffer.Items.AddRange(New System.Windows.Forms.ListViewItem() {bufferItem})
+            songlist.Items.Add(songItem)
+            buffer.Items.Add(bufferItem)
             Label10.Text = "Managing " & buffer.Items.Count & " Songs. Ready."
         End If
 
@@ -540,7 +537,7 @@ Public Class eTunes
                 tmp.SubItems.Add(buffer.Items(a).SubItems(2).Text)
                 tmp.SubItems.Add(buffer.Items(a).SubItems(3).Text)
                 tmp.SubItems.Add(buffer.Items(a).SubItems(4).Text)
-                songlist.Items.AddRange(New System.Windows.Forms.ListViewItem() {tmp})
+                songlist.Items.Add(tmp)
             Next
             songlist.EndUpdate()
             buffer.EndUpdate()
@@ -567,8 +564,8 @@ Public Class eTunes
         b3.BackgroundImage = New Bitmap(Me.GetType(), "id3a.png")
     End Sub
     Private Sub songw_Changed(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles songw.Changed
-        Dim bufferItem As New ListViewItem
-        Dim songItem As New ListViewItem
+        Dim bufferItem As ListViewItem
+        Dim songItem As ListViewItem
         Dim Tag As MP3ID3v1
         ' A file that is still being written cannot be read yet; its later Changed event updates
         ' the rows.
@@ -695,7 +692,7 @@ Public Class eTunes
                     itemy.SubItems.Add(myValues2(1))
                     itemy.SubItems.Add(myValues2(0))
                     itemy.SubItems.Add(Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Album)))
-                    buffer.Items.AddRange(New System.Windows.Forms.ListViewItem() {itemy})
+                    buffer.Items.Add(itemy)
                 End If
             End If
         Next
@@ -746,7 +743,7 @@ Public Class eTunes
             lpExecInfo.hInstApp = 0
             lpExecInfo.lpIDList = 0
 
-            Dim lngRetVal As Long = ShellExecuteEx(lpExecInfo)
+            ShellExecuteEx(lpExecInfo)
         End If
 
     End Sub
@@ -768,12 +765,11 @@ Public Class eTunes
     Private Sub MenuItem28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem28.Click
         songlist.BeginUpdate()
         buffer.BeginUpdate()
-        Dim Inix As New IniReader(Directory.GetCurrentDirectory + "\playlist.dll")
         Dim lvi, lvix As ListViewItem
         For Each lvi In songlist.SelectedItems
             ' The key is rebuilt exactly as MenuItem6_Click wrote it: the encoded form of path,
             ' then "|", then file name.
-            Inix.DeleteKey(query.Tag, SimpleCrypt(songlist.Items(lvi.Index).SubItems(3).Text & "|" & songlist.Items(lvi.Index).SubItems(2).Text))
+            listx.DeleteKey(query.Tag, SimpleCrypt(songlist.Items(lvi.Index).SubItems(3).Text & "|" & songlist.Items(lvi.Index).SubItems(2).Text))
             For Each lvix In buffer.Items
                 If lvi.SubItems(3).Text = lvix.SubItems(3).Text Then
                     buffer.Items(lvix.Index).Remove()
@@ -798,21 +794,19 @@ Public Class eTunes
             lpExecInfo.hInstApp = 0
             lpExecInfo.lpIDList = 0
 
-            Dim lngRetVal As Long = ShellExecuteEx(lpExecInfo)
+            ShellExecuteEx(lpExecInfo)
         End If
     End Sub
     Private Sub MenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub
     Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
-        Dim Inix As New IniReader(Directory.GetCurrentDirectory + "\playlist.dll")
-
         Dim menu As MenuItem = CType(sender, MenuItem)
         Dim lvi As ListViewItem
         For Each lvi In Me.songlist.SelectedItems
             ' Each song becomes one key with an empty value in the section named by the clicked
             ' menu text. Adding the same song twice reuses the same key.
-            Inix.Write(menu.Text, SimpleCrypt(lvi.SubItems(3).Text & "|" & lvi.SubItems(2).Text), "")
+            listx.Write(menu.Text, SimpleCrypt(lvi.SubItems(3).Text & "|" & lvi.SubItems(2).Text), "")
         Next
     End Sub
     Private Sub b2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles b2.Click

@@ -90,11 +90,10 @@ Public Class listwindow
             Exit Sub
         End If
         If createnew = True Then
-            Dim MyIni As New IniReader(Directory.GetCurrentDirectory & "\playlist.dll")
             Dim item As String
             ' The placeholder key gives the new name a section. It is removed before the list is
             ' reloaded.
-            MyIni.Write(nameboxtext.Text, "NewPlayList", "")
+            listx.Write(nameboxtext.Text, "NewPlayList", "")
             listx.DeleteKey(nameboxtext.Text, "NewPlayList")
             playbox.Items.Clear()
             For Each item In listx.GetSectionNames()
@@ -107,9 +106,8 @@ Public Class listwindow
             Exit Sub
         End If
         If createnew = False Then
-            Dim MyIni As New IniReader(Directory.GetCurrentDirectory & "\playlist.dll")
             Dim item As String
-            Dim Iniline As String = INIAccess.INIRead(System.IO.Directory.GetCurrentDirectory & "/" & "playlist.dll", playbox.SelectedItem, Nothing, "")
+            Dim Iniline As String = INIAccess.INIRead(Directory.GetCurrentDirectory & "/playlist.dll", playbox.SelectedItem, Nothing, "")
 
             ' The nulls between key names become "*" so the split yields one entry per key name.
             Iniline = Iniline.Replace(vbNullChar, "*")
@@ -118,7 +116,7 @@ Public Class listwindow
 
             For Each item1 As String In lines
 
-                MyIni.Write(nameboxtext.Text, item1, " ")
+                listx.Write(nameboxtext.Text, item1, " ")
             Next
             ' The keys are copied to the new name first. The old section is deleted only after
             ' that, while the selected item still holds the old name, and not when the new name
