@@ -205,7 +205,7 @@ Public Class eTunes
               If Not Directory.Exists(path) = True Then
             ops.Show()
             Me.Show()
-            MsgBox("Thank you for downloading and using eTunes." & vbCr & vbCr & "Please take a moment to select the folder containing" & vbCr & "your music files and adjust the options to your liking", 64)
+            MsgBox("Thank you for downloading and using eTunes." & vbCr & vbCr & "Please take a moment to select the folder containing" & vbCr & "your music files and adjust the options to your liking", MsgBoxStyle.Information)
             Exit Sub
             End If
         buffer.BeginUpdate()
@@ -517,7 +517,7 @@ Public Class eTunes
             ransongs.Text = randomSongs
         Else
             If IsNumeric(ransongs.Text) = False Then
-                MsgBox("Number of random songs must be a number", 48)
+                MsgBox("Number of random songs must be a number", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
             randomSongs = CInt(ransongs.Text)
@@ -591,10 +591,10 @@ Public Class eTunes
         Next
     End Sub
     Private Sub query_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles query.KeyPress
-        If e.KeyChar = ChrW(13) Then searchreg()
+        If e.KeyChar = ControlChars.Cr Then searchreg()
     End Sub
     Private Sub songlist_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles songlist.KeyPress
-        If e.KeyChar = ChrW(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             playsong()
         End If
     End Sub
@@ -629,8 +629,7 @@ Public Class eTunes
         Me.TopMost = False
     End Sub
     Private Sub x_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles x.Click
-        ' A result of 6 means the user chose Yes.
-        If MsgBox("Are you sure you want to exit eTunes?", 32 & 4) = 6 Then
+        If MsgBox("Are you sure you want to exit eTunes?", 32 & 4) = MsgBoxResult.Yes Then
             Me.Hide()
             TrayIcon.Visible = False
             Application.Exit()
@@ -659,7 +658,7 @@ Public Class eTunes
         query.Tag = dataString
         ' The key list comes back separated by null characters. Those are turned into "*" so that
         ' a single-character Split can cut it into one entry per song.
-        Dim myString As String = INIAccess.INIRead(Directory.GetCurrentDirectory & "/playlist.dll", dataString, Nothing, "").Replace(Chr(0), "*")
+        Dim myString As String = INIAccess.INIRead(Directory.GetCurrentDirectory & "/playlist.dll", dataString, Nothing, "").Replace(vbNullChar, "*")
         Dim myValues As Array = myString.Split("*")
         Dim ListValue As String
         Dim myValues2 As Array
@@ -679,7 +678,7 @@ Public Class eTunes
             myValues2 = ListValue.Split("|")
             If ListValue <> "" Then
                 If System.IO.File.Exists(myValues2(0)) = False Then
-                    If MsgBox("The song " & Chr(13) & myValues2(0) & Chr(13) & " does not seem to exist. Would you like to remove the song from this playlist?", 32 & 4) = 6 Then
+                    If MsgBox("The song " & vbCr & myValues2(0) & vbCr & " does not seem to exist. Would you like to remove the song from this playlist?", 32 & 4) = MsgBoxResult.Yes Then
                         ' The key is encoded again before deleting, because it was stored in
                         ' encoded form by MenuItem6_Click.
                         listx.DeleteKey(dataString, SimpleCrypt(ListValue))
@@ -866,7 +865,7 @@ Public Class eTunes
         newname.Text = newname.Text.Replace(":", vbNullString)
         newname.Text = newname.Text.Replace("*", vbNullString)
         newname.Text = newname.Text.Replace("?", vbNullString)
-        newname.Text = newname.Text.Replace(Chr(34), vbNullString)
+        newname.Text = newname.Text.Replace(ControlChars.Quote, vbNullString)
         newname.Text = newname.Text.Replace("<", vbNullString)
         newname.Text = newname.Text.Replace(">", vbNullString)
         If Me.songlist.SelectedItems.Count > 0 Then
@@ -882,7 +881,7 @@ Public Class eTunes
     End Sub
     Private Sub MenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem10.Click
         If songlist.SelectedItems.Count = 0 Then Exit Sub
-        If MsgBox("Are you sure you want to permanently delete" & Chr(13) & songlist.SelectedItems(0).SubItems(3).Text, 32 & 4) = 6 Then
+        If MsgBox("Are you sure you want to permanently delete" & vbCr & songlist.SelectedItems(0).SubItems(3).Text, 32 & 4) = MsgBoxResult.Yes Then
             ' The rows are removed by songw_Deleted once the watcher reports the deletion.
             IO.File.Delete(Me.songlist.SelectedItems(0).SubItems(3).Text)
         End If

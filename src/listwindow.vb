@@ -68,7 +68,7 @@ Public Class listwindow
     Private Sub Label4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label4.Click
         If playbox.SelectedItems.Count > 0 Then
             playbox.Enabled = False
-            If MsgBox("Are you sure you want to delete the playlist " & playbox.SelectedItem & "?", 32 Or 4) = MsgBoxResult.Yes Then
+            If MsgBox("Are you sure you want to delete the playlist " & playbox.SelectedItem & "?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 listx.DeleteSection(playbox.SelectedItem)
             End If
             playbox.Enabled = True
