@@ -1,4 +1,4 @@
-''' <summary>Jobs 11 to 15: tag edit, rename, delete, folder watching, properties.</summary>
+''' <summary>Tag edit, rename, delete, folder watching, properties.</summary>
 Public Class FileTests
     Private Declare Function dup Lib "libc" (ByVal fd As Integer) As Integer
     Private Declare Function dup2 Lib "libc" (ByVal oldfd As Integer, ByVal newfd As Integer) As Integer

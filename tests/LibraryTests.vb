@@ -1,4 +1,4 @@
-''' <summary>Jobs 1 to 9: start, first run, options, loading, search, sort, hide, play, random.</summary>
+''' <summary>Start, first run, options, loading, search, sort, hide, play, random.</summary>
 Public Class LibraryTests
     <Fact>
     Public Sub StartAppliesOptionsLoadsSongsAndFillsPlaylistMenu()

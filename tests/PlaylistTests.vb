@@ -1,4 +1,4 @@
-''' <summary>Jobs 16 to 19: the playlist manager, adding to, opening and removing from a playlist.</summary>
+''' <summary>The playlist manager, adding to, opening and removing from a playlist.</summary>
 Public Class PlaylistTests
     Private Shared Function Sections() As String()
         Return eTunes.eTunes.listx.GetSectionNames()

@@ -1,4 +1,4 @@
-''' <summary>Jobs 10, 20 and 21: the tray, about and registration, moving the window.</summary>
+''' <summary>The tray, about and registration, moving the window.</summary>
 Public Class WindowTests
     <Fact>
     Public Sub MinimizeHidesToTrayAndTrayRestores()
