@@ -217,16 +217,16 @@ Public Class eTunes
         ' Only the top folder is read, not subfolders, and every file in it is passed to MP3ID3v1.
         For Each filePath In Directory.GetFiles(path)
             Dim Tag As New MP3ID3v1(filePath)
-            Dim itemy As New ListViewItem
+            Dim bufferItem As New ListViewItem
             ' Removes the folder path and any backslashes to get the bare file name. For example,
             ' folder "C:\Music" and file "C:\Music\a.mp3" give "a.mp3".
             Dim bareName As String = filePath.Replace(path, "").Replace("\", "").Replace("/", "")
-            itemy.Text = Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Artist))
-            itemy.SubItems.Add(TrimComplete(Tag(MP3ID3v1.FrameTypes.Title)))
-            itemy.SubItems.Add(bareName)
-            itemy.SubItems.Add(filePath)
-            itemy.SubItems.Add(Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Album)))
-            buffer.Items.Add(itemy)
+            bufferItem.Text = Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Artist))
+            bufferItem.SubItems.Add(TrimComplete(Tag(MP3ID3v1.FrameTypes.Title)))
+            bufferItem.SubItems.Add(bareName)
+            bufferItem.SubItems.Add(filePath)
+            bufferItem.SubItems.Add(Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Album)))
+            buffer.Items.Add(bufferItem)
         Next
         copy()
         buffer.EndUpdate()
@@ -685,13 +685,13 @@ Public Class eTunes
                     End If
                 Else
                     Dim Tag As New MP3ID3v1(myValues2(0))
-                    Dim itemy As New ListViewItem
-                    itemy.Text = Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Artist))
-                    itemy.SubItems.Add(TrimComplete(Tag(MP3ID3v1.FrameTypes.Title)))
-                    itemy.SubItems.Add(myValues2(1))
-                    itemy.SubItems.Add(myValues2(0))
-                    itemy.SubItems.Add(Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Album)))
-                    buffer.Items.Add(itemy)
+                    Dim bufferItem As New ListViewItem
+                    bufferItem.Text = Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Artist))
+                    bufferItem.SubItems.Add(TrimComplete(Tag(MP3ID3v1.FrameTypes.Title)))
+                    bufferItem.SubItems.Add(myValues2(1))
+                    bufferItem.SubItems.Add(myValues2(0))
+                    bufferItem.SubItems.Add(Me.TrimComplete(Tag(MP3ID3v1.FrameTypes.Album)))
+                    buffer.Items.Add(bufferItem)
                 End If
             End If
         Next
